@@ -1,0 +1,4 @@
+<html><head><title>真TV</title></head><body>
+$$$*CCTV-1*http://www.tvsource.example/usbtv/cctv1.htm*CCTV-2*http://www.tvsource.example/usbtv/cctv2.htm*CCTV-5*http://www.tvsource.example/usbtv/cctv5.htm*CCTV-6*http://www.tvsource.example/usbtv/cctv6.htm*CCTV-13*http://www.tvsource.example/usbtv/cctv13.htm*湖南*http://www.tvsource.example/usbtv/hunan.htm*$$$
+&&&*CCTV-1 综合*http://www.tvsource.example/usbtv/cctv1.htm*CCTV-2 财经*http://www.tvsource.example/usbtv/cctv2.htm*CCTV-5 体育*http://www.tvsource.example/usbtv/cctv5.htm*CCTV-6 电影*http://www.tvsource.example/usbtv/cctv6.htm*CCTV-13 新闻*http://www.tvsource.example/usbtv/cctv13.htm*湖南卫视*http://www.tvsource.example/usbtv/hunan.htm*频道列表*http://www.tvhome.example/kj.html*官方网站*http://www.tvhome.example*帮助*http://www.tvhome.example/help*&&&
+</body></html>
