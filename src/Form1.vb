@@ -95,7 +95,7 @@ Public Class Form1
     End Sub
 
     Private Sub WebBrowser1_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
-        Me.Text = "真TV高清在线电视 V1.0 [" & WebBrowser1.DocumentTitle & "]"
+        Me.Text = "真TV高清在线电视 V1.0 [" & WebBrowser1.Document.Title & "]"
     End Sub
 
     Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
@@ -149,7 +149,6 @@ Public Class Form1
     Private Sub WebBrowser3_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser3.DocumentCompleted
 
         W3 = WebBrowser3.Document.Body.InnerText
-        ToolStripMenuItem1.Text = "dfgdsg"
         W4 = W3
         ' Expected layout: "$$$*label*url*label*url...*$$$". Either marker missing leaves the
         ' menus as they were.
