@@ -155,11 +155,12 @@ Public Class Form1
         If InStr(W4, "$$$*") > 0 And InStr(W4, "*$$$") > 0 Then
             W4s = Mid(W4, InStr(W4, "$$$*") + 4)
             ' Example: for W4 = "$$$*A*u*$$$", the start marker is at 1 and the end marker at 8.
-            ' Mid gives "A*u*$$$", and Left keeps 8 - 4 = 4 characters, "A*u*".
-            W4s = Strings.Left(W4s, InStr(W4, "*$$$") - 4)
-            ' Split replaces the 21-slot array. The lines below read up to index 11, so the text
-            ' must split into at least 12 pieces.
+            ' Mid gives "A*u*$$$", and Left keeps 8 - 1 - 3 = 4 characters, "A*u*".
+            W4s = Strings.Left(W4s, InStr(W4, "*$$$") - InStr(W4, "$$$*") - 3)
+            ' Split replaces the 21-slot array, and ReDim Preserve gives its 21 slots back, so
+            ' pieces that the text lacks are Nothing, whose Len is 0.
             W4w = Split(W4s, "*")
+            ReDim Preserve W4w(20)
 
             ' Even index is the label and the next odd index is its link. An item changes only
             ' when both are non-blank; the click handlers below read the same pairs.
@@ -171,12 +172,13 @@ Public Class Form1
             If Len(Trim(W4w(10))) > 0 And Len(Trim(W4w(11))) > 0 Then ToolStripMenuItem12.Text = "6." & W4w(10)
         End If
 
-        ' Same format with "&&&" markers for the nine 收藏 items. It needs at least 18 pieces, and
-        ' items without a pair keep their designer text.
+        ' Same format with "&&&" markers for the nine 收藏 items. Items without a pair keep their
+        ' designer text.
         If InStr(W3, "&&&*") > 0 And InStr(W3, "*&&&") > 0 Then
             W3s = Mid(W3, InStr(W3, "&&&*") + 4)
-            W3s = Strings.Left(W3s, InStr(W3, "*&&&") - 4)
+            W3s = Strings.Left(W3s, InStr(W3, "*&&&") - InStr(W3, "&&&*") - 3)
             W3w = Split(W3s, "*")
+            ReDim Preserve W3w(20)
 
             If Len(Trim(W3w(0))) > 0 And Len(Trim(W3w(1))) > 0 Then 百度ToolStripMenuItem.Text = "1." & W3w(0)
             If Len(Trim(W3w(2))) > 0 And Len(Trim(W3w(3))) > 0 Then 雅虎ToolStripMenuItem.Text = "2." & W3w(2)

@@ -175,6 +175,13 @@ Public Class Form1Tests
             Assert.True(WaitFor(Function() f.MainMenuStrip.Items(4).Text = "1.A"))
             Assert.Equal({"1.A", "2.CCTV-2", "3.CCTV-5", "4.D", "5.E", "6.F"}, Texts(f.MainMenuStrip.Items).Skip(4))
             Assert.Equal({"1.A", "2.CCTV-2 财经", "3.CCTV-5 体育", "4.D", "5.E", "6.F", "7.G", "8.H", "9.I"}, Texts(Favourites(f)))
+            ' One pair each, with text before and after the markers: the rest keep their captions
+            ' and do nothing when clicked.
+            Pane(f, 3).Navigate(PageFile("short.html", "真TV 节目菜单 $$$*J*http://j*$$$ &&&*K*http://k*&&& 完"))
+            Assert.True(WaitFor(Function() Favourites(f)(0).Text = "1.K"))
+            Assert.Equal({"1.J", "2.CCTV-2", "3.CCTV-5", "4.D", "5.E", "6.F"}, Texts(f.MainMenuStrip.Items).Skip(4))
+            Favourites(f)(8).PerformClick()
+            Assert.Equal(Source & "cctv6.htm", Pane(f, 1).Url.AbsoluteUri)
         End Using
     End Sub
 
