@@ -87,8 +87,8 @@ Public Class Form1
         strHtml = WebBrowser2.Document.Body.InnerText
         w = WebBrowser2.Url.AbsoluteUri
         TextBox1.Text = w
-        ' The fallback page is used when the loaded text has no "CCTV".
-        If InStr(strHtml, "CCTV") = 0 Then
+        ' The fallback page is used when the loaded text has no "CCTV", unless it is the fallback.
+        If InStr(strHtml, "CCTV") = 0 And w <> "http://www.tvhome.example/kj.html" Then
             WebBrowser2.Navigate("http://www.tvhome.example/kj.html")
         End If
 
