@@ -26,7 +26,7 @@ Partial Class Form1
         Me.退出XToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.显示VToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.置顶关ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.限制比例关ToolStripMenuItem = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.收藏AToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.百度ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.雅虎ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -89,7 +89,7 @@ Partial Class Form1
         '
         '显示VToolStripMenuItem
         '
-        Me.显示VToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.置顶关ToolStripMenuItem, Me.限制比例关ToolStripMenuItem})
+        Me.显示VToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.置顶关ToolStripMenuItem, Me.ToolStripSeparator1})
         Me.显示VToolStripMenuItem.Name = "显示VToolStripMenuItem"
         Me.显示VToolStripMenuItem.Size = New System.Drawing.Size(59, 20)
         Me.显示VToolStripMenuItem.Text = "显示(&V)"
@@ -100,10 +100,10 @@ Partial Class Form1
         Me.置顶关ToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.置顶关ToolStripMenuItem.Text = "置顶　　　开"
         '
-        '限制比例关ToolStripMenuItem
+        'ToolStripSeparator1
         '
-        Me.限制比例关ToolStripMenuItem.Name = "限制比例关ToolStripMenuItem"
-        Me.限制比例关ToolStripMenuItem.Size = New System.Drawing.Size(149, 6)
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(149, 6)
         '
         '收藏AToolStripMenuItem
         '
@@ -308,7 +308,7 @@ Partial Class Form1
     Friend WithEvents WebBrowser2 As System.Windows.Forms.WebBrowser
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents WebBrowser3 As System.Windows.Forms.WebBrowser
-    Friend WithEvents 限制比例关ToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
